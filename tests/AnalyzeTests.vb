@@ -71,9 +71,11 @@ Public Class AnalyzeTests
     <Fact>
     Sub ChangingTheNumberOfVariablesAnalysesTheNewMap()
         Dim form As frmmain = MainForm()
-        SetCells(form, "1", "1", "1", "1")
-        Assert.Equal("F = |A|B", form.TreeView1.Nodes("A").Text)
         form.NumericUpDown1.Value = 3
+        SetCells(form, "1", "1", "", "")
+        Assert.Equal("F = |A|B", form.TreeView1.Nodes("A").Text)
+        ' The row labels stay 0 and 1, so no cell value changes on the way.
+        form.NumericUpDown1.Value = 2
         Assert.Equal("F = |A", form.TreeView1.Nodes("A").Text)
     End Sub
 
