@@ -395,10 +395,8 @@ Partial Public Class frmmain
         ' A group fixes the variables whose bits are set in mask to the bits of value. It is prime
         ' when freeing any one of those variables would take in a zero. Each prime is kept as its
         ' cells, mask, value and number of literals.
-        Dim ones As Integer = 0
         Dim primes As New List(Of Integer())
         For mask As Integer = 0 To size - 1
-            If truttebol(mask) = 1 Then ones = ones Or (1 << mask)
             For value As Integer = 0 To size - 1
                 If (value And Not mask) = 0 AndAlso GroupCells(mask, value) <> -1 Then
                     Dim prime As Boolean = True
@@ -414,6 +412,10 @@ Partial Public Class frmmain
             Next
         Next
 
+        Dim ones As Integer = 0
+        For m As Integer = 0 To size - 1
+            If truttebol(m) = 1 Then ones = ones Or (1 << m)
+        Next
         Dim best As List(Of Integer) = Nothing
         FindCover(ones, primes, New List(Of Integer), 0, best, 0)
 
