@@ -139,6 +139,9 @@ Partial Public Class frmmain
     ''' content becomes "0".
     ''' </summary>
     Private Sub karnaughmap_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles karnaughmap.CellDoubleClick
+        ' A pending edit is committed before the cell is cycled, so it can't overwrite the new value.
+        ' This runs even when a header cell was double-clicked.
+        karnaughmap.EndEdit()
         If e.RowIndex >= 0 AndAlso e.ColumnIndex > 0 Then
             Select Case karnaughmap.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
                 Case "1"
@@ -151,9 +154,6 @@ Partial Public Class frmmain
                     karnaughmap.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "0"
             End Select
         End If
-        ' The edit is committed before Analyze reads the grid. This runs even when a header cell
-        ' was double-clicked.
-        karnaughmap.EndEdit()
         Analyze()
         karnaughmap.Refresh()
     End Sub

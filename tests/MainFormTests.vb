@@ -39,6 +39,12 @@ Public Class MainFormTests
             seen.Add(form.karnaughmap.Rows(0).Cells(1).Value)
         Next
         Assert.Equal({"1", "X", "0", "1"}, seen)
+        ' Under Mono the second press of a real double click opens the editing box first.
+        form.karnaughmap.CurrentCell = form.karnaughmap.Rows(2).Cells(3)
+        form.karnaughmap.BeginEdit(True)
+        Raise(form.karnaughmap, "OnCellDoubleClick", New DataGridViewCellEventArgs(3, 2))
+        Assert.Equal("1", form.karnaughmap.Rows(2).Cells(3).Value)
+        Assert.Contains("ABCD", Terms(form))
         form.karnaughmap.Rows(0).Cells(2).Value = "7"
         Assert.Equal("", form.karnaughmap.Rows(0).Cells(2).Value)
         form.karnaughmap.Rows(0).Cells(2).Value = "X"
