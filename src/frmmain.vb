@@ -81,8 +81,8 @@ Partial Public Class frmmain
         ValidateContents()
     End Sub
     ''' <summary>
-    ''' Only "1", "0" and "X" are kept. Any other content, including a missing value, is cleared to
-    ''' "".
+    ''' Only "1" and "X" are kept. "0" and any other content, including a missing value, become the
+    ''' zero state that Show Zeroes asks for: "0" when zeroes are shown and "" when they are hidden.
     ''' </summary>
     Private Sub ValidateContents()
         For i As Integer = 0 To karnaughmap.RowCount - 1
@@ -91,11 +91,11 @@ Partial Public Class frmmain
                 If s = "1" Then
                     karnaughmap.Rows(i).Cells(j).Value = "1"
                 ElseIf s = "0" Then
-                    karnaughmap.Rows(i).Cells(j).Value = "0"
+                    karnaughmap.Rows(i).Cells(j).Value = IIf(ShowZeroesToolStripMenuItem.Checked, "0", "")
                 ElseIf s = "X" Then
                     karnaughmap.Rows(i).Cells(j).Value = "X"
                 Else
-                    karnaughmap.Rows(i).Cells(j).Value = ""
+                    karnaughmap.Rows(i).Cells(j).Value = IIf(ShowZeroesToolStripMenuItem.Checked, "0", "")
                 End If
             Next
         Next
@@ -136,7 +136,7 @@ Partial Public Class frmmain
 #Region "Double Click Cell"
     ''' <summary>
     ''' Each double click cycles the cell through "" or "0", then "1", then "X", then "0". Any other
-    ''' content becomes "0".
+    ''' content becomes "0". ValidateContents then shows that "0" as "" while zeroes are hidden.
     ''' </summary>
     Private Sub karnaughmap_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles karnaughmap.CellDoubleClick
         ' A pending edit is committed before the cell is cycled, so it can't overwrite the new value.

@@ -309,47 +309,58 @@ Public Class frmtruthtable
 
     ''' <summary>
     ''' Copies each Value cell back to the map cell it was loaded from in frmtruthtable_Load. The
-    ''' two mappings must stay mirrored, or values land on the wrong minterms. The dialog stays open
+    ''' two mappings must stay mirrored, or values land on the wrong minterms. Rows are found by
+    ''' their Dec cell, as a click on a column header may have sorted them. The dialog stays open
     ''' after Insert.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Select Case Me.DataGridView1.ColumnCount
             ' Two variables: map row 0 holds minterms 0 and 1, and row 1 holds minterms 2 and 3.
             Case 4
-                frmmain.karnaughmap.Rows.Item(0).Cells(1).Value = Me.DataGridView1.Rows.Item(0).Cells(3).Value
-                frmmain.karnaughmap.Rows.Item(0).Cells(2).Value = Me.DataGridView1.Rows.Item(1).Cells(3).Value
-                frmmain.karnaughmap.Rows.Item(1).Cells(1).Value = Me.DataGridView1.Rows.Item(2).Cells(3).Value
-                frmmain.karnaughmap.Rows.Item(1).Cells(2).Value = Me.DataGridView1.Rows.Item(3).Cells(3).Value
+                frmmain.karnaughmap.Rows.Item(0).Cells(1).Value = MintermRow(0).Cells(3).Value
+                frmmain.karnaughmap.Rows.Item(0).Cells(2).Value = MintermRow(1).Cells(3).Value
+                frmmain.karnaughmap.Rows.Item(1).Cells(1).Value = MintermRow(2).Cells(3).Value
+                frmmain.karnaughmap.Rows.Item(1).Cells(2).Value = MintermRow(3).Cells(3).Value
             Case 5
-                frmmain.karnaughmap.Rows.Item(0).Cells(1).Value = Me.DataGridView1.Rows.Item(0).Cells(4).Value
-                frmmain.karnaughmap.Rows.Item(0).Cells(2).Value = Me.DataGridView1.Rows.Item(1).Cells(4).Value
-                frmmain.karnaughmap.Rows.Item(0).Cells(4).Value = Me.DataGridView1.Rows.Item(2).Cells(4).Value
-                frmmain.karnaughmap.Rows.Item(0).Cells(3).Value = Me.DataGridView1.Rows.Item(3).Cells(4).Value
-                frmmain.karnaughmap.Rows.Item(1).Cells(1).Value = Me.DataGridView1.Rows.Item(4).Cells(4).Value
-                frmmain.karnaughmap.Rows.Item(1).Cells(2).Value = Me.DataGridView1.Rows.Item(5).Cells(4).Value
-                frmmain.karnaughmap.Rows.Item(1).Cells(4).Value = Me.DataGridView1.Rows.Item(6).Cells(4).Value
-                frmmain.karnaughmap.Rows.Item(1).Cells(3).Value = Me.DataGridView1.Rows.Item(7).Cells(4).Value
+                frmmain.karnaughmap.Rows.Item(0).Cells(1).Value = MintermRow(0).Cells(4).Value
+                frmmain.karnaughmap.Rows.Item(0).Cells(2).Value = MintermRow(1).Cells(4).Value
+                frmmain.karnaughmap.Rows.Item(0).Cells(4).Value = MintermRow(2).Cells(4).Value
+                frmmain.karnaughmap.Rows.Item(0).Cells(3).Value = MintermRow(3).Cells(4).Value
+                frmmain.karnaughmap.Rows.Item(1).Cells(1).Value = MintermRow(4).Cells(4).Value
+                frmmain.karnaughmap.Rows.Item(1).Cells(2).Value = MintermRow(5).Cells(4).Value
+                frmmain.karnaughmap.Rows.Item(1).Cells(4).Value = MintermRow(6).Cells(4).Value
+                frmmain.karnaughmap.Rows.Item(1).Cells(3).Value = MintermRow(7).Cells(4).Value
             ' Map row 3 takes minterms 8-11 and map row 2 takes 12-15, matching the Gray-coded row
             ' order used when loading.
             Case 6
-                frmmain.karnaughmap.Rows.Item(0).Cells(1).Value = Me.DataGridView1.Rows.Item(0).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(0).Cells(2).Value = Me.DataGridView1.Rows.Item(1).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(0).Cells(4).Value = Me.DataGridView1.Rows.Item(2).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(0).Cells(3).Value = Me.DataGridView1.Rows.Item(3).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(1).Cells(1).Value = Me.DataGridView1.Rows.Item(4).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(1).Cells(2).Value = Me.DataGridView1.Rows.Item(5).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(1).Cells(4).Value = Me.DataGridView1.Rows.Item(6).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(1).Cells(3).Value = Me.DataGridView1.Rows.Item(7).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(3).Cells(1).Value = Me.DataGridView1.Rows.Item(8).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(3).Cells(2).Value = Me.DataGridView1.Rows.Item(9).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(3).Cells(4).Value = Me.DataGridView1.Rows.Item(10).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(3).Cells(3).Value = Me.DataGridView1.Rows.Item(11).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(2).Cells(1).Value = Me.DataGridView1.Rows.Item(12).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(2).Cells(2).Value = Me.DataGridView1.Rows.Item(13).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(2).Cells(4).Value = Me.DataGridView1.Rows.Item(14).Cells(5).Value
-                frmmain.karnaughmap.Rows.Item(2).Cells(3).Value = Me.DataGridView1.Rows.Item(15).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(0).Cells(1).Value = MintermRow(0).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(0).Cells(2).Value = MintermRow(1).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(0).Cells(4).Value = MintermRow(2).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(0).Cells(3).Value = MintermRow(3).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(1).Cells(1).Value = MintermRow(4).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(1).Cells(2).Value = MintermRow(5).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(1).Cells(4).Value = MintermRow(6).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(1).Cells(3).Value = MintermRow(7).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(3).Cells(1).Value = MintermRow(8).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(3).Cells(2).Value = MintermRow(9).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(3).Cells(4).Value = MintermRow(10).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(3).Cells(3).Value = MintermRow(11).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(2).Cells(1).Value = MintermRow(12).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(2).Cells(2).Value = MintermRow(13).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(2).Cells(4).Value = MintermRow(14).Cells(5).Value
+                frmmain.karnaughmap.Rows.Item(2).Cells(3).Value = MintermRow(15).Cells(5).Value
         End Select
         ' Repaints the map so the copied values show at once.
         frmmain.karnaughmap.Refresh()
     End Sub
+
+    ''' <summary>
+    ''' Returns the row whose Dec cell holds the given minterm, wherever a sort has moved it.
+    ''' </summary>
+    Private Function MintermRow(ByVal minterm As Integer) As DataGridViewRow
+        For Each row As DataGridViewRow In Me.DataGridView1.Rows
+            If row.Cells(0).Value = minterm Then Return row
+        Next
+        Return Nothing
+    End Function
 End Class

@@ -168,16 +168,17 @@ Module modmain
         ' Five stepped rectangles follow the corner curves instead of filling square corners.
         If fill = True Then
             Dim rect1 As New Rectangle(x + 3 - 1, y + 3 - 1, width - 3, height - 3 - 1)
-            Dim rect2 As New Rectangle(x + 2 - 1, y + 4 - 1, width - 2, height - 4)
-            Dim rect3 As New Rectangle(x + 1, y + 6 - 1, width - 1, height - 6 + 1)
-            Dim rect4 As New Rectangle(x + 4 - 1, y + 2 - 1, width - 4, height - 2)
-            Dim rect5 As New Rectangle(x + 6, y + 1 - 1, width - 6, height - 1 + 1)
+            Dim rect2 As New Rectangle(x + 2 - 1, y + 4 - 1, width - 2, height - 5)
+            Dim rect3 As New Rectangle(x + 1, y + 6 - 1, width - 1, height - 9)
+            Dim rect4 As New Rectangle(x + 4 - 1, y + 2 - 1, width - 5, height - 2)
+            Dim rect5 As New Rectangle(x + 6, y + 1 - 1, width - 11, height - 1 + 1)
             e.Graphics.FillRectangle(brush_, rect1)
             e.Graphics.FillRectangle(brush_, rect2)
             e.Graphics.FillRectangle(brush_, rect3)
             e.Graphics.FillRectangle(brush_, rect4)
             e.Graphics.FillRectangle(brush_, rect5)
         End If
+        pen2.Dispose()
     End Sub
 
     ''' <summary>
@@ -185,20 +186,22 @@ Module modmain
     ''' stepped curve on the right.
     ''' </summary>
     Sub AndSymbol(ByVal e As System.Windows.Forms.PaintEventArgs, ByVal x As Integer, ByVal y As Integer)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 0, y + 0, x + 16, y + 0)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 0, y + 0, x + 0, y + 24)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 0, y + 24, x + 16, y + 24)
+        Dim pen As New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0))
+        e.Graphics.DrawLine(pen, x + 0, y + 0, x + 16, y + 0)
+        e.Graphics.DrawLine(pen, x + 0, y + 0, x + 0, y + 24)
+        e.Graphics.DrawLine(pen, x + 0, y + 24, x + 16, y + 24)
 
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 17, y + 1, x + 18, y + 1)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 17, y + 23, x + 18, y + 23)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 19, y + 22, x + 20, y + 22)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 19, y + 2, x + 20, y + 2)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 20, y + 2, x + 23, y + 5)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 20, y + 22, x + 23, y + 19)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 23, y + 18, x + 23, y + 19)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 23, y + 5, x + 23, y + 6)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 24, y + 7, x + 24, y + 9)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 24, y + 15, x + 24, y + 17)
-        e.Graphics.DrawLine(New System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 0, 0, 0)), x + 25, y + 10, x + 25, y + 14)
+        e.Graphics.DrawLine(pen, x + 17, y + 1, x + 18, y + 1)
+        e.Graphics.DrawLine(pen, x + 17, y + 23, x + 18, y + 23)
+        e.Graphics.DrawLine(pen, x + 19, y + 22, x + 20, y + 22)
+        e.Graphics.DrawLine(pen, x + 19, y + 2, x + 20, y + 2)
+        e.Graphics.DrawLine(pen, x + 20, y + 2, x + 23, y + 5)
+        e.Graphics.DrawLine(pen, x + 20, y + 22, x + 23, y + 19)
+        e.Graphics.DrawLine(pen, x + 23, y + 18, x + 23, y + 19)
+        e.Graphics.DrawLine(pen, x + 23, y + 5, x + 23, y + 6)
+        e.Graphics.DrawLine(pen, x + 24, y + 7, x + 24, y + 9)
+        e.Graphics.DrawLine(pen, x + 24, y + 15, x + 24, y + 17)
+        e.Graphics.DrawLine(pen, x + 25, y + 10, x + 25, y + 14)
+        pen.Dispose()
     End Sub
 End Module

@@ -38,7 +38,8 @@ Public Class MainFormTests
             Raise(form.karnaughmap, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
             seen.Add(form.karnaughmap.Rows(0).Cells(1).Value)
         Next
-        Assert.Equal({"1", "X", "0", "1"}, seen)
+        ' Zeroes are hidden, so the zero after X shows as an empty cell.
+        Assert.Equal({"1", "X", "", "1"}, seen)
         ' Under Mono the second press of a real double click opens the editing box first.
         form.karnaughmap.CurrentCell = form.karnaughmap.Rows(2).Cells(3)
         form.karnaughmap.BeginEdit(True)
@@ -75,14 +76,17 @@ Public Class MainFormTests
         Dim form As frmmain = MainForm()
         Dim pairs = Function() {form.ShowZeroesToolStripMenuItem.Checked, form.CheckBox1.Checked, form.ShowAddressToolStripMenuItem.Checked, form.CheckBox2.Checked, form.ShowGroupingsToolStripMenuItem.Checked, form.CheckBox3.Checked}
         Assert.Equal({False, False, True, True, True, True}, pairs())
+        form.karnaughmap.Rows(0).Cells(1).Value = "1"
         form.ShowZeroesToolStripMenuItem.PerformClick()
         form.ShowAddressToolStripMenuItem.PerformClick()
         form.ShowGroupingsToolStripMenuItem.PerformClick()
         Assert.Equal({True, True, False, False, False, False}, pairs())
+        Assert.Equal({"1", "0"}, {form.karnaughmap.Rows(0).Cells(1).Value, form.karnaughmap.Rows(3).Cells(4).Value})
         Raise(form.CheckBox1, "OnClick", EventArgs.Empty)
         Raise(form.CheckBox2, "OnClick", EventArgs.Empty)
         Raise(form.CheckBox3, "OnClick", EventArgs.Empty)
         Assert.Equal({False, False, True, True, True, True}, pairs())
+        Assert.Equal({"1", ""}, {form.karnaughmap.Rows(0).Cells(1).Value, form.karnaughmap.Rows(3).Cells(4).Value})
     End Sub
 
     <Fact>
@@ -110,6 +114,8 @@ Public Class MainFormTests
                    listed = Enumerable.Range(0, 16).Select(Function(r) CStr(table.Rows(r).Cells(5).Value)).ToArray()
                    Raise(table, "OnCellClick", New DataGridViewCellEventArgs(5, 11))
                    Raise(table, "OnCellClick", New DataGridViewCellEventArgs(5, 2))
+                   ' A click on the Dec header sorts the rows; Insert must still find each minterm.
+                   table.Sort(table.Columns(0), ComponentModel.ListSortDirection.Descending)
                    Press(dialog, "Insert")
                    Press(dialog, "Close")
                End Sub)
