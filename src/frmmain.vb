@@ -23,7 +23,7 @@ Partial Public Class frmmain
     Friend WithEvents webbrowsers As System.Windows.Forms.WebBrowser
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
-    Private okna As Boolean
+    Private formshown As Boolean
 #End Region
 
 #Region "Form Load"
@@ -279,8 +279,8 @@ Partial Public Class frmmain
 
 #Region "Change Map Size"
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumericUpDown1.ValueChanged
-        ' Size changes are ignored while okna is False.
-        If okna = True Then
+        ' Size changes are ignored while formshown is False.
+        If formshown = True Then
             With karnaughmap
                 ' Rows times data columns always gives 2^n cells: 2x2 for two variables, 2x4 for
                 ' three and 4x4 for four. Values other than 2, 3 and 4 leave the map as it is.
@@ -376,18 +376,18 @@ Partial Public Class frmmain
         varcount = NumericUpDown1.Value
         Dim size As Integer = 2 ^ varcount
         ' A cell's minterm is its row label followed by its column header, read as binary.
-        ' truttebol holds 1 for a one, 2 for a don't care and 0 for anything else.
+        ' truthtable holds 1 for a one, 2 for a don't care and 0 for anything else.
         For i As Integer = 0 To karnaughmap.RowCount - 1
             vertical(i) = karnaughmap.Rows(i).Cells(0).Value
             For j As Integer = 1 To karnaughmap.ColumnCount - 1
                 horizontal(j - 1) = karnaughmap.Columns(j).HeaderText
                 Select Case karnaughmap.Rows(i).Cells(j).Value
                     Case "1"
-                        truttebol(Bin2Dec(vertical(i) & horizontal(j - 1))) = 1
+                        truthtable(Bin2Dec(vertical(i) & horizontal(j - 1))) = 1
                     Case "X"
-                        truttebol(Bin2Dec(vertical(i) & horizontal(j - 1))) = 2
+                        truthtable(Bin2Dec(vertical(i) & horizontal(j - 1))) = 2
                     Case Else
-                        truttebol(Bin2Dec(vertical(i) & horizontal(j - 1))) = 0
+                        truthtable(Bin2Dec(vertical(i) & horizontal(j - 1))) = 0
                 End Select
             Next
         Next
@@ -414,7 +414,7 @@ Partial Public Class frmmain
 
         Dim ones As Integer = 0
         For m As Integer = 0 To size - 1
-            If truttebol(m) = 1 Then ones = ones Or (1 << m)
+            If truthtable(m) = 1 Then ones = ones Or (1 << m)
         Next
         Dim best As List(Of Integer) = Nothing
         FindCover(ones, primes, New List(Of Integer), 0, best, 0)
@@ -449,7 +449,7 @@ Partial Public Class frmmain
         Dim cells As Integer = 0
         For m As Integer = 0 To 2 ^ varcount - 1
             If (m And mask) = value Then
-                If truttebol(m) = 0 Then Return -1
+                If truthtable(m) = 0 Then Return -1
                 cells = cells Or (1 << m)
             End If
         Next
@@ -496,7 +496,7 @@ Partial Public Class frmmain
         oWrite.WriteLine("<html><body><table border=""1"">")
         oWrite.WriteLine("<tr><th>Gate</th><th>Inputs</th><th>Output</th></tr>")
         For Each term As String In terms
-            DivideDiviTu(term)
+            DivideTerm(term)
             Dim inputs As String = String.Join(", ", New String() {var1, var2, var3, var4}.Where(Function(v) v <> "")).Replace("|", "NOT ")
             oWrite.WriteLine("<tr><td>" & IIf(var2 = "", "", "AND") & "</td><td>" & inputs & "</td><td>" & IIf(terms.Length = 1, "F", "OR") & "</td></tr>")
         Next
@@ -665,7 +665,7 @@ Partial Public Class frmmain
 
     Private Sub frmmain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Set only once the form has first been displayed.
-        okna = True
+        formshown = True
     End Sub
 
 
@@ -679,26 +679,26 @@ Partial Public Class frmmain
         Dim y As Integer
         ' Alpha 30 out of 255 leaves this brush mostly transparent. The same brush goes to every
         ' term, and only the pen colour changes from one term to the next.
-        Dim brett As New SolidBrush(Color.FromArgb(30, 116, 236, 113))
+        Dim brush As New SolidBrush(Color.FromArgb(30, 116, 236, 113))
         Dim pen As Pen
 
         'Draw addresses
         If ShowAddressToolStripMenuItem.Checked Then
             For x = 0 To karnaughmap.RowCount - 1
                 For y = 1 To karnaughmap.ColumnCount - 1
-                    Dim gg As String, nn As Font, map As Point
+                    Dim address As String, nn As Font, position As Point
 
                     ' The row label in column 0 comes first and the column header second, so the
                     ' row's bits lead the text handed to Bin2Dec. Column 0 holds only that label
                     ' and gets no address, which is why y starts at 1.
-                    gg = Bin2Dec(karnaughmap.Rows(x).Cells(0).Value & karnaughmap.Columns(y).HeaderText)
+                    address = Bin2Dec(karnaughmap.Rows(x).Cells(0).Value & karnaughmap.Columns(y).HeaderText)
                     nn = Me.Font
                     ' The vertical position is (x + 1) * 35 + 9, so row 0 gives 44 and row 2 gives
                     ' 114. The horizontal position starts at (y + 1) * 60, which is 120 for the
                     ' first data column. It then moves left by DavidBlaine's result for the same
                     ' address, plus 3.
-                    map = New Point((y + 1) * 60 - (DavidBlaine(Bin2Dec(karnaughmap.Rows(x).Cells(0).Value & karnaughmap.Columns(y).HeaderText)) + 3), (x + 1) * 35 + 23 - 14)
-                    TextRenderer.DrawText(e.Graphics, gg, nn, map, Color.FromArgb(255, Color.FromArgb(9540253)))
+                    position = New Point((y + 1) * 60 - (DavidBlaine(Bin2Dec(karnaughmap.Rows(x).Cells(0).Value & karnaughmap.Columns(y).HeaderText)) + 3), (x + 1) * 35 + 23 - 14)
+                    TextRenderer.DrawText(e.Graphics, address, nn, position, Color.FromArgb(255, Color.FromArgb(9540253)))
                 Next y
             Next x
         End If
@@ -724,40 +724,40 @@ Partial Public Class frmmain
                         ' Example: a|bc|d is column 4, row 4, one cell.
                         Select Case TreeView1.Nodes("A").Nodes(i3).Text
                             Case a & "|" & b & c & "|" & d
-                                FakeRectangle(e, 4, 4, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 4, 4, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & "|" & b & c & d
-                                FakeRectangle(e, 3, 4, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 4, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & "|" & b & "|" & c & d
-                                FakeRectangle(e, 2, 4, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 4, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & "|" & b & "|" & c & "|" & d
-                                FakeRectangle(e, 1, 4, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 4, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
 
                             Case a & b & c & "|" & d
-                                FakeRectangle(e, 4, 3, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 4, 3, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & b & c & d
-                                FakeRectangle(e, 3, 3, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 3, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & b & "|" & c & d
-                                FakeRectangle(e, 2, 3, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 3, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & b & "|" & c & "|" & d
-                                FakeRectangle(e, 1, 3, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 3, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
 
                             Case "|" & a & b & c & "|" & d
-                                FakeRectangle(e, 4, 2, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 4, 2, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & b & c & d
-                                FakeRectangle(e, 3, 2, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 2, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & b & "|" & c & d
-                                FakeRectangle(e, 2, 2, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 2, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & b & "|" & c & "|" & d
-                                FakeRectangle(e, 1, 2, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 2, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
 
                             Case "|" & a & "|" & b & c & "|" & d
-                                FakeRectangle(e, 4, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 4, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & b & c & d
-                                FakeRectangle(e, 3, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & b & "|" & c & d
-                                FakeRectangle(e, 2, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & b & "|" & c & "|" & d
-                                FakeRectangle(e, 1, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
 
                             Case "|" & b & c & "|" & d
                                 ' A group that wraps from the top row to the bottom row is drawn
@@ -765,175 +765,175 @@ Partial Public Class frmmain
                                 ' are a pair. Flags one to three are off in the top piece and on
                                 ' in the bottom piece, and flags five to seven are the reverse.
                                 ' Add or change both calls together.
-                                FakeRectangle(e, 4, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
-                                FakeRectangle(e, 4, 4, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
+                                FakeRectangle(e, 4, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
+                                FakeRectangle(e, 4, 4, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
                             Case a & c & "|" & d
-                                FakeRectangle(e, 4, 3, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 4, 3, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case b & c & "|" & d
-                                FakeRectangle(e, 4, 2, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 4, 2, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & c & "|" & d
-                                FakeRectangle(e, 4, 1, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 4, 1, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & b & c & d
-                                FakeRectangle(e, 3, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
-                                FakeRectangle(e, 3, 4, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
+                                FakeRectangle(e, 3, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
+                                FakeRectangle(e, 3, 4, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
                             Case a & c & d
-                                FakeRectangle(e, 3, 3, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 3, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case b & c & d
-                                FakeRectangle(e, 3, 2, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 2, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & c & d
-                                FakeRectangle(e, 3, 1, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 1, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & b & "|" & c & d
-                                FakeRectangle(e, 2, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
-                                FakeRectangle(e, 2, 4, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
+                                FakeRectangle(e, 2, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
+                                FakeRectangle(e, 2, 4, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
                             Case a & "|" & c & d
-                                FakeRectangle(e, 2, 3, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 3, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case b & "|" & c & d
-                                FakeRectangle(e, 2, 2, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 2, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & c & d
-                                FakeRectangle(e, 2, 1, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 1, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & b & "|" & c & "|" & d
-                                FakeRectangle(e, 1, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
-                                FakeRectangle(e, 1, 4, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
+                                FakeRectangle(e, 1, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
+                                FakeRectangle(e, 1, 4, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
                             Case a & "|" & c & "|" & d
-                                FakeRectangle(e, 1, 3, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 3, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case b & "|" & c & "|" & d
-                                FakeRectangle(e, 1, 2, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 2, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & c & "|" & d
-                                FakeRectangle(e, 1, 1, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & "|" & b & "|" & d
                                 ' A group that wraps from the left column to the right column is
                                 ' split the same way. The left piece (x = 1) takes False, True,
                                 ' True, True, True, True, False, False. The right piece (x = 4)
                                 ' takes True, True, False, False, False, True, True, True. Every
                                 ' left-right wrap in the 3- and 4-input maps uses this same pair.
-                                FakeRectangle(e, 1, 4, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
-                                FakeRectangle(e, 4, 4, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
+                                FakeRectangle(e, 1, 4, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
+                                FakeRectangle(e, 4, 4, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
                             Case a & "|" & b & c
-                                FakeRectangle(e, 3, 4, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 4, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & "|" & b & d
-                                FakeRectangle(e, 2, 4, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 4, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & "|" & b & "|" & c
-                                FakeRectangle(e, 1, 4, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 4, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & b & "|" & d
-                                FakeRectangle(e, 1, 3, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
-                                FakeRectangle(e, 4, 3, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
+                                FakeRectangle(e, 1, 3, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
+                                FakeRectangle(e, 4, 3, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
                             Case a & b & c
-                                FakeRectangle(e, 3, 3, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 3, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & b & d
-                                FakeRectangle(e, 2, 3, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 3, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & b & "|" & c
-                                FakeRectangle(e, 1, 3, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 3, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & b & "|" & d
-                                FakeRectangle(e, 1, 2, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
-                                FakeRectangle(e, 4, 2, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
+                                FakeRectangle(e, 1, 2, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
+                                FakeRectangle(e, 4, 2, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
                             Case "|" & a & b & c
-                                FakeRectangle(e, 3, 2, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 2, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & b & d
-                                FakeRectangle(e, 2, 2, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 2, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & b & "|" & c
-                                FakeRectangle(e, 1, 2, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 2, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & b & "|" & d
-                                FakeRectangle(e, 1, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
-                                FakeRectangle(e, 4, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
+                                FakeRectangle(e, 1, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
+                                FakeRectangle(e, 4, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
                             Case "|" & a & "|" & b & c
-                                FakeRectangle(e, 3, 1, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 1, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & b & d
-                                FakeRectangle(e, 2, 1, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 1, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & b & "|" & c
-                                FakeRectangle(e, 1, 1, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
 
                             ' A term with only c and d literals covers one full column (height 4).
                             ' Below, a term with only a and b literals covers one full row (width
                             ' 4).
                             Case c & "|" & d
-                                FakeRectangle(e, 4, 1, 1, 4, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 4, 1, 1, 4, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
 
                             Case c & d
-                                FakeRectangle(e, 3, 1, 1, 4, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 1, 1, 4, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
 
                             Case "|" & c & d
-                                FakeRectangle(e, 2, 1, 1, 4, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 1, 1, 4, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
 
                             Case "|" & c & "|" & d
-                                FakeRectangle(e, 1, 1, 1, 4, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 1, 4, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
 
                             Case a & "|" & b
-                                FakeRectangle(e, 1, 4, 4, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 4, 4, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & b
-                                FakeRectangle(e, 1, 3, 4, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 3, 4, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & b
-                                FakeRectangle(e, 1, 2, 4, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 2, 4, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & b
-                                FakeRectangle(e, 1, 1, 4, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 4, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
 
                             Case "|" & b & "|" & d
                                 ' The four corner cells make one group, so it is drawn as four
                                 ' one-cell pieces, each with its own flag set. These four sets
                                 ' appear nowhere else.
-                                FakeRectangle(e, 1, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, False, False)
-                                FakeRectangle(e, 4, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, False, False, True, True, True)
-                                FakeRectangle(e, 1, 4, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, False, False, False, False)
-                                FakeRectangle(e, 4, 4, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, False, False, True)
+                                FakeRectangle(e, 1, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, False, False)
+                                FakeRectangle(e, 4, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, False, False, True, True, True)
+                                FakeRectangle(e, 1, 4, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, False, False, False, False)
+                                FakeRectangle(e, 4, 4, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, False, False, True)
                             Case "|" & b & c
-                                FakeRectangle(e, 3, 1, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
-                                FakeRectangle(e, 3, 4, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
+                                FakeRectangle(e, 3, 1, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
+                                FakeRectangle(e, 3, 4, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
                             Case "|" & b & d
-                                FakeRectangle(e, 2, 1, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
-                                FakeRectangle(e, 2, 4, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
+                                FakeRectangle(e, 2, 1, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
+                                FakeRectangle(e, 2, 4, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
                             Case "|" & b & "|" & c
-                                FakeRectangle(e, 1, 1, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
-                                FakeRectangle(e, 1, 4, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
+                                FakeRectangle(e, 1, 1, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
+                                FakeRectangle(e, 1, 4, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
                             Case a & "|" & d
-                                FakeRectangle(e, 1, 3, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
-                                FakeRectangle(e, 4, 3, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
+                                FakeRectangle(e, 1, 3, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
+                                FakeRectangle(e, 4, 3, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
                             Case a & c
-                                FakeRectangle(e, 3, 3, 2, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 3, 2, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & d
-                                FakeRectangle(e, 2, 3, 2, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 3, 2, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & "|" & c
-                                FakeRectangle(e, 1, 3, 2, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 3, 2, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case b & "|" & d
-                                FakeRectangle(e, 1, 2, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
-                                FakeRectangle(e, 4, 2, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
+                                FakeRectangle(e, 1, 2, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
+                                FakeRectangle(e, 4, 2, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
                             Case b & c
-                                FakeRectangle(e, 3, 2, 2, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 2, 2, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case b & d
-                                FakeRectangle(e, 2, 2, 2, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 2, 2, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case b & "|" & c
-                                FakeRectangle(e, 1, 2, 2, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 2, 2, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & d
-                                FakeRectangle(e, 1, 1, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
-                                FakeRectangle(e, 4, 1, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
+                                FakeRectangle(e, 1, 1, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
+                                FakeRectangle(e, 4, 1, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
                             Case "|" & a & c
-                                FakeRectangle(e, 3, 1, 2, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 1, 2, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & d
-                                FakeRectangle(e, 2, 1, 2, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 1, 2, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & c
-                                FakeRectangle(e, 1, 1, 2, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 2, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & d
-                                FakeRectangle(e, 1, 1, 1, 4, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
-                                FakeRectangle(e, 4, 1, 1, 4, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
+                                FakeRectangle(e, 1, 1, 1, 4, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
+                                FakeRectangle(e, 4, 1, 1, 4, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
                             Case c
-                                FakeRectangle(e, 3, 1, 2, 4, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 1, 2, 4, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case d
-                                FakeRectangle(e, 2, 1, 2, 4, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 1, 2, 4, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & c
-                                FakeRectangle(e, 1, 1, 2, 4, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 2, 4, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & b
-                                FakeRectangle(e, 1, 1, 4, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
-                                FakeRectangle(e, 1, 4, 4, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
+                                FakeRectangle(e, 1, 1, 4, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, False, False, True, True, True, True, True)
+                                FakeRectangle(e, 1, 4, 4, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, True, True, False, False, False, True)
                             Case a
-                                FakeRectangle(e, 1, 3, 4, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 3, 4, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case b
-                                FakeRectangle(e, 1, 2, 4, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 2, 4, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a
-                                FakeRectangle(e, 1, 1, 4, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 4, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case Else
 
                                 ' Text that matches no case, including an empty one, outlines all
                                 ' sixteen cells. The 3- and 2-input maps do the same for their
                                 ' whole grids.
-                                FakeRectangle(e, 1, 1, 4, 4, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 4, 4, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                         End Select
                     Next
                 Case 3
@@ -945,62 +945,62 @@ Partial Public Class frmmain
                         ' column 4, row 1. With only two rows, the only wraps are left-right.
                         Select Case TreeView1.Nodes("A").Nodes(i3).Text
                             Case "|" & a & "|" & b & "|" & c
-                                FakeRectangle(e, 1, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & b & c
-                                FakeRectangle(e, 2, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & b & "|" & c
-                                FakeRectangle(e, 4, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 4, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & "|" & b & "|" & c
-                                FakeRectangle(e, 1, 2, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 2, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & b & c
-                                FakeRectangle(e, 3, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & b & "|" & c
-                                FakeRectangle(e, 4, 2, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 4, 2, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & "|" & b & c
-                                FakeRectangle(e, 2, 2, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 2, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & b & c
-                                FakeRectangle(e, 3, 2, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 2, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & c
-                                FakeRectangle(e, 1, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
-                                FakeRectangle(e, 4, 1, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
+                                FakeRectangle(e, 1, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
+                                FakeRectangle(e, 4, 1, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
                             Case "|" & a & c
-                                FakeRectangle(e, 2, 1, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 1, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & "|" & c
-                                FakeRectangle(e, 1, 2, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
-                                FakeRectangle(e, 4, 2, 1, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
+                                FakeRectangle(e, 1, 2, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
+                                FakeRectangle(e, 4, 2, 1, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
                             Case a & c
-                                FakeRectangle(e, 2, 2, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 2, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & b & "|" & c
-                                FakeRectangle(e, 1, 1, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & b & c
-                                FakeRectangle(e, 2, 1, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 1, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case b & "|" & c
-                                FakeRectangle(e, 4, 1, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 4, 1, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case b & c
-                                FakeRectangle(e, 3, 1, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 1, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & "|" & b
-                                FakeRectangle(e, 1, 1, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a & b
-                                FakeRectangle(e, 3, 1, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 1, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & "|" & b
-                                FakeRectangle(e, 1, 2, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 2, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case a & b
-                                FakeRectangle(e, 3, 2, 2, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 2, 2, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & a
-                                FakeRectangle(e, 1, 1, 4, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 4, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & b
-                                FakeRectangle(e, 1, 1, 2, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 2, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case "|" & c
-                                FakeRectangle(e, 1, 1, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
-                                FakeRectangle(e, 4, 1, 1, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
+                                FakeRectangle(e, 1, 1, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, False, True, True, True, True, True, False, False)
+                                FakeRectangle(e, 4, 1, 1, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected, True, True, False, False, False, True, True, True)
                             Case a
-                                FakeRectangle(e, 1, 2, 4, 1, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 2, 4, 1, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case b
-                                FakeRectangle(e, 3, 1, 2, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 3, 1, 2, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case c
-                                FakeRectangle(e, 2, 1, 2, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 2, 1, 2, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                             Case Else
-                                FakeRectangle(e, 1, 1, 4, 2, pen, brett, TreeView1.Nodes("A").Nodes(i3).IsSelected)
+                                FakeRectangle(e, 1, 1, 4, 2, pen, brush, TreeView1.Nodes("A").Nodes(i3).IsSelected)
                         End Select
                     Next
                 Case 2
@@ -1062,9 +1062,9 @@ Partial Public Class frmmain
                         ' Only the selected term passes True. Otherwise the argument is left out
                         ' and FakeRectangle's own default applies.
                         If TreeView1.Nodes(0).Nodes(i3).IsSelected = True Then
-                            FakeRectangle(e, x, y, iwidth, iheight, pen, brett, True)
+                            FakeRectangle(e, x, y, iwidth, iheight, pen, brush, True)
                         Else
-                            FakeRectangle(e, x, y, iwidth, iheight, pen, brett)
+                            FakeRectangle(e, x, y, iwidth, iheight, pen, brush)
                         End If
 
                     Next

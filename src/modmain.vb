@@ -1,7 +1,7 @@
 Module modmain
     Public oWrite As System.IO.StreamWriter
     Public oRead As System.IO.StreamReader
-    Public utoknilowie As New System.Random
+    Public randomizer As New System.Random
     Public border As Integer = 5
     Public a = "A"
     Public b = "B"
@@ -15,12 +15,12 @@ Module modmain
     Public var4 As String = ""
     Public horizontal(3) As String
     Public vertical(3) As String
-    Public truttebol(15) As Integer
+    Public truthtable(15) As Integer
     Sub DefineColors()
         For a As Integer = 0 To 15
             ' Alpha 200 keeps groups see-through over the map. Next excludes 180, so each channel
             ' stays in 0..179 and no colour comes close to white. Colours may repeat.
-            colors(a) = Color.FromArgb(200, utoknilowie.Next(0, 180), utoknilowie.Next(0, 180), utoknilowie.Next(0, 180))
+            colors(a) = Color.FromArgb(200, randomizer.Next(0, 180), randomizer.Next(0, 180), randomizer.Next(0, 180))
         Next
     End Sub
     ''' <summary>
@@ -28,7 +28,7 @@ Module modmain
     ''' character after it. Characters beyond the fourth slot are dropped, and an empty term leaves
     ''' all four empty. Example: "A|BC" gives "A", "|B", "C", "".
     ''' </summary>
-    Sub DivideDiviTu(ByVal what As String)
+    Sub DivideTerm(ByVal what As String)
         var1 = ""
         var2 = ""
         var3 = ""
