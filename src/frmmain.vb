@@ -672,7 +672,6 @@ Partial Public Class frmmain
     Private Sub karnaughmap_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles karnaughmap.Paint
 
         Dim i3 As Integer
-        Dim inumber As Integer = 0
         Dim iwidth As Integer
         Dim iheight As Integer
         Dim x As Integer
@@ -686,19 +685,18 @@ Partial Public Class frmmain
         If ShowAddressToolStripMenuItem.Checked Then
             For x = 0 To karnaughmap.RowCount - 1
                 For y = 1 To karnaughmap.ColumnCount - 1
-                    Dim address As String, nn As Font, position As Point
+                    Dim address As String, position As Point
 
                     ' The row label in column 0 comes first and the column header second, so the
                     ' row's bits lead the text handed to Bin2Dec. Column 0 holds only that label
                     ' and gets no address, which is why y starts at 1.
                     address = Bin2Dec(karnaughmap.Rows(x).Cells(0).Value & karnaughmap.Columns(y).HeaderText)
-                    nn = Me.Font
                     ' The vertical position is (x + 1) * 35 + 9, so row 0 gives 44 and row 2 gives
                     ' 114. The horizontal position starts at (y + 1) * 60, which is 120 for the
                     ' first data column. It then moves left by DavidBlaine's result for the same
                     ' address, plus 3.
-                    position = New Point((y + 1) * 60 - (DavidBlaine(Bin2Dec(karnaughmap.Rows(x).Cells(0).Value & karnaughmap.Columns(y).HeaderText)) + 3), (x + 1) * 35 + 23 - 14)
-                    TextRenderer.DrawText(e.Graphics, address, nn, position, Color.FromArgb(255, Color.FromArgb(9540253)))
+                    position = New Point((y + 1) * 60 - (DavidBlaine(Bin2Dec(karnaughmap.Rows(x).Cells(0).Value & karnaughmap.Columns(y).HeaderText)) + 3), (x + 1) * 35 + 9)
+                    TextRenderer.DrawText(e.Graphics, address, Me.Font, position, Color.FromArgb(255, Color.FromArgb(9540253)))
                 Next y
             Next x
         End If

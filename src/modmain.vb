@@ -69,12 +69,11 @@ Module modmain
         Dim I As Integer
         Dim K As Long
         Dim Top As Integer = Len(Num) - 1
-        Dim Last As Object = Top
 
         For I = Top To 0 Step -1
             ' Mid is 1-based, so I = Top reads the first character, which gets the highest weight,
             ' 2^Top.
-            Dim Digit As Object = Mid(Num, Last + 1 - I, 1)
+            Dim Digit As String = Mid(Num, Top + 1 - I, 1)
             K = IIf(Digit = "1", K + 2 ^ I, K)
         Next
         Bin2Dec = K
@@ -103,7 +102,6 @@ Module modmain
         height += 35 - border * 2
         height *= cellheight
         height += (border * 2) * (cellheight - 1)
-        Dim pen2 As New System.Drawing.Pen(System.Drawing.SystemColors.GradientActiveCaption)
         If ul = True Then
             Dim p1 As New Point(x + 6, y)
             Dim p2 As New Point(x + 5, y + 1)
@@ -167,18 +165,17 @@ Module modmain
 
         ' Five stepped rectangles follow the corner curves instead of filling square corners.
         If fill = True Then
-            Dim rect1 As New Rectangle(x + 3 - 1, y + 3 - 1, width - 3, height - 3 - 1)
-            Dim rect2 As New Rectangle(x + 2 - 1, y + 4 - 1, width - 2, height - 5)
-            Dim rect3 As New Rectangle(x + 1, y + 6 - 1, width - 1, height - 9)
-            Dim rect4 As New Rectangle(x + 4 - 1, y + 2 - 1, width - 5, height - 2)
-            Dim rect5 As New Rectangle(x + 6, y + 1 - 1, width - 11, height - 1 + 1)
+            Dim rect1 As New Rectangle(x + 2, y + 2, width - 3, height - 4)
+            Dim rect2 As New Rectangle(x + 1, y + 3, width - 2, height - 5)
+            Dim rect3 As New Rectangle(x + 1, y + 5, width - 1, height - 9)
+            Dim rect4 As New Rectangle(x + 3, y + 1, width - 5, height - 2)
+            Dim rect5 As New Rectangle(x + 6, y, width - 11, height)
             e.Graphics.FillRectangle(brush_, rect1)
             e.Graphics.FillRectangle(brush_, rect2)
             e.Graphics.FillRectangle(brush_, rect3)
             e.Graphics.FillRectangle(brush_, rect4)
             e.Graphics.FillRectangle(brush_, rect5)
         End If
-        pen2.Dispose()
     End Sub
 
     ''' <summary>
